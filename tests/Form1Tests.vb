@@ -54,23 +54,15 @@ Public Class Form1Tests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub MostNetbooksSetsTheClassValueAndRestoreClearsIt()
+    <Theory>
+    <InlineData("Button1", "Button3", ClassKey)>
+    <InlineData("Button2", "Button4", VideoKey)>
+    Public Sub ButtonSetsItsValueAndRestoreClearsIt(ByVal button As String, ByVal restore As String, ByVal key As String)
         Using form As Form1 = ShowForm1()
-            Assert.Equal(1, Click(form, "Button1"))
-            Assert.Equal(1, Registry.GetValue(ClassKey, ValueName, Nothing))
-            Assert.Equal(1, Click(form, "Button3"))
-            Assert.Equal(0, Registry.GetValue(ClassKey, ValueName, Nothing))
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub LenovoSetsTheVideoValueAndRestoreClearsIt()
-        Using form As Form1 = ShowForm1()
-            Assert.Equal(1, Click(form, "Button2"))
-            Assert.Equal(1, Registry.GetValue(VideoKey, ValueName, Nothing))
-            Assert.Equal(1, Click(form, "Button4"))
-            Assert.Equal(0, Registry.GetValue(VideoKey, ValueName, Nothing))
+            Assert.Equal(1, Click(form, button))
+            Assert.Equal(1, Registry.GetValue(key, ValueName, Nothing))
+            Assert.Equal(1, Click(form, restore))
+            Assert.Equal(0, Registry.GetValue(key, ValueName, Nothing))
         End Using
     End Sub
 
