@@ -6,8 +6,12 @@ Public Class Form1
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
-        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SYSTEM\ControlSet001\Control\Class\{4D36E968-E325-11CE-BFC1-08002BE10318}\0000", "Display1_DownScalingSupported", 1, Microsoft.Win32.RegistryValueKind.DWord)
-        MsgBox("Process completed successfully. Please restart your computer for changes to take effect!", vbExclamation)
+        Try
+            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SYSTEM\ControlSet001\Control\Class\{4D36E968-E325-11CE-BFC1-08002BE10318}\0000", "Display1_DownScalingSupported", 1, Microsoft.Win32.RegistryValueKind.DWord)
+            MsgBox("Process completed successfully. Please restart your computer for changes to take effect!", vbExclamation)
+        Catch ex As Exception When TypeOf ex Is UnauthorizedAccessException OrElse TypeOf ex Is Security.SecurityException
+            MsgBox(ex.Message & vbNewLine & "Please run this Program as Administrator!", vbCritical)
+        End Try
 
     End Sub
 
@@ -17,8 +21,12 @@ Public Class Form1
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 
-        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Control\Video\(154229D9-2695-4849-A329-88A1A7C4860A)\0000", "Display1_DownScalingSupported", 1, Microsoft.Win32.RegistryValueKind.DWord)
-        MsgBox("Process completed successfully. Please restart your computer for changes to take effect!", vbExclamation)
+        Try
+            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Control\Video\{154229D9-2695-4849-A329-88A1A7C4860A}\0000", "Display1_DownScalingSupported", 1, Microsoft.Win32.RegistryValueKind.DWord)
+            MsgBox("Process completed successfully. Please restart your computer for changes to take effect!", vbExclamation)
+        Catch ex As Exception When TypeOf ex Is UnauthorizedAccessException OrElse TypeOf ex Is Security.SecurityException
+            MsgBox(ex.Message & vbNewLine & "Please run this Program as Administrator!", vbCritical)
+        End Try
 
     End Sub
 
@@ -31,15 +39,23 @@ Public Class Form1
    
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 
-        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SYSTEM\ControlSet001\Control\Class\{4D36E968-E325-11CE-BFC1-08002BE10318}\0000", "Display1_DownScalingSupported", 0, Microsoft.Win32.RegistryValueKind.DWord)
-        MsgBox("Process completed successfully. Please restart your computer for changes to take effect!", vbExclamation)
+        Try
+            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SYSTEM\ControlSet001\Control\Class\{4D36E968-E325-11CE-BFC1-08002BE10318}\0000", "Display1_DownScalingSupported", 0, Microsoft.Win32.RegistryValueKind.DWord)
+            MsgBox("Process completed successfully. Please restart your computer for changes to take effect!", vbExclamation)
+        Catch ex As Exception When TypeOf ex Is UnauthorizedAccessException OrElse TypeOf ex Is Security.SecurityException
+            MsgBox(ex.Message & vbNewLine & "Please run this Program as Administrator!", vbCritical)
+        End Try
 
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
 
-        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Control\Video\(154229D9-2695-4849-A329-88A1A7C4860A)\0000", "Display1_DownScalingSupported", 0, Microsoft.Win32.RegistryValueKind.DWord)
-        MsgBox("Process completed successfully. Please restart your computer for changes to take effect!", vbExclamation)
+        Try
+            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Control\Video\{154229D9-2695-4849-A329-88A1A7C4860A}\0000", "Display1_DownScalingSupported", 0, Microsoft.Win32.RegistryValueKind.DWord)
+            MsgBox("Process completed successfully. Please restart your computer for changes to take effect!", vbExclamation)
+        Catch ex As Exception When TypeOf ex Is UnauthorizedAccessException OrElse TypeOf ex Is Security.SecurityException
+            MsgBox(ex.Message & vbNewLine & "Please run this Program as Administrator!", vbCritical)
+        End Try
 
     End Sub
 

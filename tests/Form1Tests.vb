@@ -1,8 +1,13 @@
 Public Class Form1Tests
 
     Private Const ClassKey As String = "HKEY_LOCAL_MACHINE\SYSTEM\ControlSet001\Control\Class\{4D36E968-E325-11CE-BFC1-08002BE10318}\0000"
-    Private Const VideoKey As String = "HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Control\Video\(154229D9-2695-4849-A329-88A1A7C4860A)\0000"
+    Private Const VideoKey As String = "HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Control\Video\{154229D9-2695-4849-A329-88A1A7C4860A}\0000"
     Private Const ValueName As String = "Display1_DownScalingSupported"
+
+    ''' <summary>
+    ''' Sets the test process's effective user: 65534 (nobody) may not write the registry folder, 0 (root) may.
+    ''' </summary>
+    Private Declare Function seteuid Lib "libc" (ByVal uid As Integer) As Integer
 
     ''' <summary>
     ''' Runs action while a timer closes every modal form (message box) that comes up; returns how many did.
@@ -63,6 +68,20 @@ Public Class Form1Tests
             Assert.Equal(1, Registry.GetValue(key, ValueName, Nothing))
             Assert.Equal(1, Click(form, restore))
             Assert.Equal(0, Registry.GetValue(key, ValueName, Nothing))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ButtonWithoutAdministratorRightsShowsAnErrorAndChangesNothing()
+        Using form As Form1 = ShowForm1()
+            Registry.LocalMachine.DeleteSubKeyTree(ClassKey.Substring("HKEY_LOCAL_MACHINE\".Length), False)
+            Assert.Equal(0, seteuid(65534))
+            Try
+                Assert.Equal(1, Click(form, "Button1"))
+            Finally
+                seteuid(0)
+            End Try
+            Assert.Null(Registry.GetValue(ClassKey, ValueName, Nothing))
         End Using
     End Sub
 
